@@ -56,9 +56,9 @@ Public Class Form1Tests
         Find(Of Button)("BtnStart").PerformClick()
     End Sub
 
-    ''' <summary>Sets the kit's buttons, the other axes at rest, and lets the form poll it.</summary>
-    Private Sub Press(ByVal buttons As Integer)
-        File.WriteAllText(kitFile, buttons & " 0 0 0 0 0 0 0")
+    ''' <summary>Sets the kit's buttons and axes (x y z r u v pov), and lets the form poll it.</summary>
+    Private Sub Press(ByVal buttons As Integer, Optional ByVal axes As String = "0 0 0 0 0 0 0")
+        File.WriteAllText(kitFile, buttons & " " & axes)
         Pump()
     End Sub
 
@@ -88,8 +88,7 @@ Public Class Form1Tests
         Assert.Equal({"[Synth] open", "[Synth] close"}, Sent())
         Assert.Equal("Start", Find(Of Button)("BtnStart").Text)
 
-        File.WriteAllText(kitFile, "0 5 0 0 0 0 0 0")
-        Pump()
+        Press(0, "5 0 0 0 0 0 0")
         Assert.Equal("0", Find(Of Label)("Label2").Text)
     End Sub
 
@@ -97,8 +96,7 @@ Public Class Form1Tests
     Public Sub InputShowsTheKitsButtonsAndAxes()
         Open()
         ClickStart()
-        File.WriteAllText(kitFile, "2 100 200 300 400 500 600 8")
-        Pump()
+        Press(2, "100 200 300 400 500 600 8")
         Assert.Equal({"2", "100", "200", "300", "400", "500", "600", "8"},
                      Enumerable.Range(1, 8).Select(Function(i) Find(Of Label)("Label" & i).Text))
     End Sub
