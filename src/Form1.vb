@@ -284,7 +284,7 @@ Public Class Form1
                 Else
                     .Items.Add(MC.Label)
                     ' The name must match exactly, spaces included. If no device matches, cp stays
-                    ' 0 and the first device is preselected.
+                    ' 0 and the first device is preselected; with no device listed, none is.
                     If MC.Label = "Out To MIDI Yoke:  1" Then
                         cp = i
                     End If
@@ -292,6 +292,7 @@ Public Class Form1
             Next
 
             .EndUpdate()
+            If .Items.Count = 0 Then cp = -1
         End With
         Return cp
     End Function

@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 Imports iontomidi.mMidi
 
 Public Class clsMidi
-	Private hDev As Integer = 0
+	Private hDev As IntPtr = IntPtr.Zero
 	Private Info As MIDIOUTCAPS
 	Public Opened As Boolean = False
 	''' <summary>

@@ -106,13 +106,14 @@ int midiOutOpen(intptr_t *handle, int id, int callback, int instance, int flags)
     if (h == MAX_HANDLES)
         return 4; /* MMSYSERR_ALLOCATED */
     handle_port[h] = port + 1;
-    *handle = h;
+    *handle = (intptr_t)&handle_port[h]; /* pointer-sized, as winmm's handles are */
     record(port, "open");
     return 0;
 }
 
-static int open_port(intptr_t h)
+static int open_port(intptr_t handle)
 {
+    intptr_t h = (int *)handle - handle_port;
     return h > 0 && h < MAX_HANDLES ? handle_port[h] - 1 : -1;
 }
 
@@ -132,7 +133,7 @@ int midiOutClose(intptr_t h)
     int port = open_port(h);
     if (port < 0)
         return 5;
-    handle_port[h] = 0;
+    *(int *)h = 0;
     record(port, "close");
     return 0;
 }
