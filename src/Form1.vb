@@ -241,7 +241,7 @@ Public Class Form1
 
 
         ' Indexes above 32 always report not pressed.
-        If index > JOY_RETURNV Then
+        If index > 32 Then
 
             Return False
 
