@@ -13,12 +13,12 @@ Public Class clsMidi
 		Opened = (midiOutOpen(hDev, DevID, 0, 0, 0) = 0)
 	End Sub
 
-	Public Sub Note_On(ByVal Channel As Byte, ByVal Note As Byte, ByVal Volume As Byte)
+	Public Sub Note_On(ByVal Status As Byte, ByVal Note As Byte, ByVal Volume As Byte)
 		Dim dwMsg As Integer = Volume
 		dwMsg = (dwMsg << 8) + Note
-		' The low byte is sent as the status byte: Channel &H90, Note 60, Volume 100 gives
+		' The low byte is sent as the status byte: Status &H90, Note 60, Volume 100 gives
 		' &H643C90.
-		dwMsg = (dwMsg << 8) + Channel
+		dwMsg = (dwMsg << 8) + Status
 		Dim Result As Integer = midiOutShortMsg(hDev, dwMsg)
 		If Result <> 0 Then
 			MsgBox("Note_On error " & Result.ToString)
